@@ -1,0 +1,3 @@
+Partial Class MainFrm
+
+End Class
