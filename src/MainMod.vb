@@ -79,25 +79,6 @@ Module MainMod
         PawnInx = tmpPawnInx
         If pb_sender.Name <> pb_source.Name Then
             Try
-                ' Strike before MoveFromA2B, which overwrites the destination image; the victim's
-                ' picture is copied to its cage from that image.
-                If pb_sender.Tag <> "" Then
-                    StrikePawn(pb_sender.Name, PawnInx)
-                End If
-                MoveFromA2B(pb_source, pb_sender)
-                pb_source.Tag = ""
-                MainFrm.ToolTip.SetToolTip(pb_source, "")
-                ' The Tag holds the pawn's MyBaseLocation and is what GetPawnInx is looked up
-                ' with. An empty Tag marks an empty field everywhere in this module.
-                pb_sender.Tag = Pawns(PawnInx).MyBaseLocation
-                pb_source.Image = Nothing
-                MainFrm.ToolTip.SetToolTip(pb_sender, Pawns(PawnInx).Animal & "(Power=" & Pawns(PawnInx).Strength.ToString & ")")
-                Pawns(PawnInx).MyCurrentLocation = pb_sender.Name
-                SimPawns(PawnInx).MyCurrentLocation = pb_sender.Name
-
-                'Correct power when Pawn is caught in a trap or jumps out of a trap.
-                Pawns(PawnInx).Strength = SetPower(PawnInx)
-
                 'Store what has happened.
                 If MoveHistory Is Nothing Then
                     MoveHistoryInx = 0
@@ -115,6 +96,26 @@ Module MainMod
                 MoveHistory(MoveHistoryInx).Source = pb_source
                 MoveHistory(MoveHistoryInx).Destination = pb_sender
                 MoveHistory(MoveHistoryInx).KillCount = 0
+                ' Strike after the move's MoveHistory entry is appended, since StrikePawn books the
+                ' capture on it, and before MoveFromA2B, which overwrites the destination image;
+                ' the victim's picture is copied to its cage from that image.
+                If pb_sender.Tag <> "" Then
+                    StrikePawn(pb_sender.Name, PawnInx)
+                End If
+                MoveFromA2B(pb_source, pb_sender)
+                pb_source.Tag = ""
+                MainFrm.ToolTip.SetToolTip(pb_source, "")
+                ' The Tag holds the pawn's MyBaseLocation and is what GetPawnInx is looked up
+                ' with. An empty Tag marks an empty field everywhere in this module.
+                pb_sender.Tag = Pawns(PawnInx).MyBaseLocation
+                pb_source.Image = Nothing
+                MainFrm.ToolTip.SetToolTip(pb_sender, Pawns(PawnInx).Animal & "(Power=" & Pawns(PawnInx).Strength.ToString & ")")
+                Pawns(PawnInx).MyCurrentLocation = pb_sender.Name
+                SimPawns(PawnInx).MyCurrentLocation = pb_sender.Name
+
+                'Correct power when Pawn is caught in a trap or jumps out of a trap.
+                Pawns(PawnInx).Strength = SetPower(PawnInx)
+
                 SetMovePicture()
 
 
@@ -347,8 +348,10 @@ Module MainMod
                 pb_hulp.AllowDrop = True
             Next
             If e.Button = Windows.Forms.MouseButtons.Left And MouseIsDown Then
-                ' DoDragDrop returns only when the drag ends; MouseIsDown is reset afterwards so
-                ' one press gives one drag.
+                ' DoDragDrop returns only when the drag ends, and the source keeps getting
+                ' MouseMove events meanwhile; MouseIsDown is reset before it so one press gives
+                ' one drag.
+                MouseIsDown = False
                 sender.DoDragDrop(sender, DragDropEffects.Copy)
             End If
             MouseIsDown = False

@@ -222,6 +222,7 @@ Public Class Rollback
                 PbDestination.Image = Nothing
                 PbDestination.Tag = ""
                 Pawns(PawnInx).MyCurrentLocation = PbSource.Name
+                Pawns(PawnInx).Strength = SetPower(PawnInx)
 
                 If Debugrun = True Then WriteLog("Rollback PawnInx=" & MoveHistory(i).PawnInx)
                 If Debugrun = True Then WriteLog("Rollback Pbsource.name=" & PbSource.Name)
@@ -399,8 +400,10 @@ Public Class Rollback
 
             Next
             ' When every entry was revived, TmpKilledPawns was never assigned and KilledPawns
-            ' becomes Nothing, which MakeRestorePoint checks before step 5.
+            ' becomes Nothing, which MakeRestorePoint checks before step 5. KilledPawnInx points
+            ' at the last kept entry again, for StrikePawn's next capture.
             KilledPawns = TmpKilledPawns
+            KilledPawnInx = KilledPawnsCount
             If Debugrun = True Then WriteLog("[RollBack-ReviveKilledPawns] einde")
         Catch ex As Exception
             If Debugrun = True Then WriteLog("------ERROR DUMP------")

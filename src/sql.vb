@@ -150,7 +150,7 @@ Module SQL
     ''' GAMESTAGE, CURRENT_PLAYER, TXT_INFO and DESCRIPTION by name, so the query must select those
     ''' columns.
     ''' </summary>
-    Function Get_SaveGames(ByVal MySQL As String, ByRef Succes As Boolean) As SavegamesRecord
+    Function Get_SaveGames(ByVal MySQL As String, ByRef Succes As Boolean, Optional ByVal GameId As Integer = 0) As SavegamesRecord
 
         Try
             If Connect.State() = ConnectionState.Closed Then Connect.Open()
@@ -158,6 +158,8 @@ Module SQL
             Dim SqlDbCmd As SQLiteCommand
             SqlDbCmd = Connect.CreateCommand()
             SqlDbCmd.CommandText = MySQL
+            ' The game id is bound to @ID, which the caller's statement may name.
+            SqlDbCmd.Parameters.AddWithValue("@ID", GameId)
 
 
             Dim Datareader As SQLiteDataReader = SqlDbCmd.ExecuteReader()
@@ -600,7 +602,7 @@ Module SQL
     ''' would shrink the array and drop the later moves. RecNums missing from the result leave empty
     ''' entries.
     ''' </summary>
-    Public Function Get_MoveHistory(ByVal MySQL) As Boolean
+    Public Function Get_MoveHistory(ByVal MySQL, Optional ByVal GameId = 0) As Boolean
         Dim myResult As Boolean = False ' Flag for function
         Dim RecNum As Integer
         Dim mySource As PictureBox = Nothing
@@ -616,6 +618,7 @@ Module SQL
             Dim SqlDbCmd As SQLiteCommand
             SqlDbCmd = Connect.CreateCommand
             SqlDbCmd.CommandText = MySQL
+            SqlDbCmd.Parameters.AddWithValue("@ID", GameId)
 
             ' Clear previous movement before loading history
             If MoveHistory IsNot Nothing Then MoveHistory = Nothing
@@ -676,7 +679,7 @@ Module SQL
     ''' Works like Get_MoveHistory but for KilledPawns. The index is RecNum, rows must arrive
     ''' ordered by RecNum, and an empty result gives True with KilledPawns left Nothing.
     ''' </summary>
-    Public Function Get_KilledPawns(ByVal MySQL) As Boolean
+    Public Function Get_KilledPawns(ByVal MySQL, Optional ByVal GameId = 0) As Boolean
         Dim myResult As Boolean = False ' Flag for function
         Dim RecNum As Integer
         Dim myKillingField As PictureBox = Nothing
@@ -690,6 +693,7 @@ Module SQL
             Dim SqlDbCmd As SQLiteCommand
             SqlDbCmd = Connect.CreateCommand
             SqlDbCmd.CommandText = MySQL
+            SqlDbCmd.Parameters.AddWithValue("@ID", GameId)
 
             ' Clear previous killed pawns before loading history
             If KilledPawns IsNot Nothing Then KilledPawns = Nothing
@@ -741,7 +745,7 @@ Module SQL
     ''' Fills Pawns in place at each row's INX with no resize, so Pawns must already be large enough
     ''' for every INX in the result. Returns True only if at least one row was read.
     ''' </summary>
-    Function Get_Pawns(ByVal MySQL) As Boolean
+    Function Get_Pawns(ByVal MySQL, Optional ByVal GameId = 0) As Boolean
         Dim myResult As Boolean = False ' Flag for function
 
         'Open Connection
@@ -754,6 +758,7 @@ Module SQL
             Dim SqlDbCmd As SQLiteCommand
             SqlDbCmd = Connect.CreateCommand
             SqlDbCmd.CommandText = MySQL
+            SqlDbCmd.Parameters.AddWithValue("@ID", GameId)
 
 
             Dim Datareader As SQLiteDataReader = SqlDbCmd.ExecuteReader()
@@ -800,7 +805,7 @@ Module SQL
     ''' Runs the caller's statement after resetting the connection as doRollBack does. Returns False
     ''' after showing the error.
     ''' </summary>
-    Public Function RemoveSaveGame(ByVal SQLCmd As String) As Boolean
+    Public Function RemoveSaveGame(ByVal SQLCmd As String, Optional ByVal GameId As Integer = 0) As Boolean
         Dim myResult As Boolean = False ' Flag for function
 
         Try
@@ -811,6 +816,7 @@ Module SQL
             Dim SqlDbCmd As SQLiteCommand
             SqlDbCmd = Connect.CreateCommand()
             SqlDbCmd.CommandText = SQLCmd
+            SqlDbCmd.Parameters.AddWithValue("@ID", GameId)
             SqlDbCmd.ExecuteNonQuery()
 
             SqlDbCmd.Dispose()
@@ -831,7 +837,7 @@ Module SQL
     ''' PlayerSequence must already hold every INX the query returns. Returns True only if at least
     ''' one row was read.
     ''' </summary>
-    Function Get_player(ByVal MySQL As String) As Boolean
+    Function Get_player(ByVal MySQL As String, Optional ByVal GameId As Integer = 0) As Boolean
         Dim myResult As Boolean = False ' Flag for function
 
         Try
@@ -843,6 +849,7 @@ Module SQL
             Dim SqlDbCmd As SQLiteCommand
             SqlDbCmd = Connect.CreateCommand
             SqlDbCmd.CommandText = MySQL
+            SqlDbCmd.Parameters.AddWithValue("@ID", GameId)
 
             Dim Datareader As SQLiteDataReader = SqlDbCmd.ExecuteReader()
             Do While Datareader.Read()
