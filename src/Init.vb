@@ -205,9 +205,10 @@ Module Init
         MainFrm.pb_yield_button.Image = graphics.pb_yield_active.Image
         MainFrm.pb_draw_button.Image = graphics.pb_draw_active.Image
         MainFrm.pb_undo.Image = graphics.pb_rollback_inactive.Image
-        ' Drops the previous game's moves. Together with RollBackPossible = False and
-        ' MoveHistoryInx = -1, the history reads as empty.
+        ' Drops the previous game's moves and captures. Together with RollBackPossible = False
+        ' and MoveHistoryInx = -1, the history reads as empty.
         If MoveHistory IsNot Nothing Then MoveHistory = Nothing
+        If KilledPawns IsNot Nothing Then KilledPawns = Nothing
         RollBackPossible = False
         ' -1 means no move is recorded yet.
         MoveHistoryInx = -1

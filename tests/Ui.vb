@@ -34,18 +34,21 @@ Friend Module Ui
                          done.Set()
                      End Try
                  End Sub)
-        done.Wait()
+        ' A box that nothing answers would hold the thread for good.
+        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("The UI thread is held, likely by a modal box.")
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
-    ''' <summary>Calls act on every tick until it returns True.</summary>
-    Sub Later(act As Func(Of Boolean))
+    ''' <summary>Calls act on every tick until it returns True; the timer rests while act runs.</summary>
+    Function Later(act As Func(Of Boolean)) As Timer
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               If act() Then t.Stop()
+                               t.Stop()
+                               If Not act() Then t.Start()
                            End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
 
     ''' <summary>Clicks, once it shows, the button with this caption on a window other than MainFrm.</summary>
     Sub Answer(caption As String)
