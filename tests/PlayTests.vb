@@ -21,9 +21,7 @@ Public Class PlayTests
     Sub A_capture_cages_the_victim_and_is_booked_on_the_capturing_move()
         Ui.Run(Sub()
                    NewHumanGame()
-                   For Each m In {"pb_G05 pb_G04", "pb_C03 pb_C04", "pb_G04 pb_F04", "pb_C04 pb_D04", "pb_F04 pb_E04", "pb_C07 pb_C06", "pb_E04 pb_D04"}
-                       Drop(m.Split(" ")(0), m.Split(" ")(1))
-                   Next
+                   PlayToCapture()
                    Assert.Equal("pb_blue_home3", Pawns(11).MyCurrentLocation)
                    Assert.Same(Forms.graphics.pb_blue_panther.Image, Square("pb_blue_home3").Image)
                    Assert.Equal("pb_red_home3", Square("pb_D04").Tag)
@@ -106,7 +104,7 @@ Public Class PlayTests
     Sub New_game_takes_the_players_from_ChoosePlayers_and_cancel_keeps_the_board()
         Ui.Run(Sub()
                    NewHumanGame()
-                   Drop("pb_G01", "pb_F01")
+                   PlayToCapture()
                    Later(Function()
                              Dim dlg = Forms.ChoosePlayers
                              If Not dlg.Visible Then Return False
@@ -123,7 +121,8 @@ Public Class PlayTests
                    Assert.Equal("Running", GameStage)
                    Assert.Equal(0, CurrentPlayer)
                    Assert.Null(MoveHistory)
-                   Assert.Equal("pb_red_home0", Square("pb_G01").Tag)
+                   Assert.Null(KilledPawns)
+                   Assert.Equal("pb_red_home3", Square("pb_G05").Tag)
 
                    Drop("pb_G01", "pb_F01")
                    Answer("Cancel")

@@ -41,10 +41,16 @@ Public Class RollbackTests
     Sub Undoing_a_capture_brings_the_captured_pawn_back()
         Ui.Run(Sub()
                    NewHumanGame()
-                   For Each m In {"pb_G05 pb_G04", "pb_C03 pb_C04", "pb_G04 pb_F04", "pb_C04 pb_D04", "pb_F04 pb_E04", "pb_C07 pb_C06", "pb_E04 pb_D04"}
-                       Drop(m.Split(" ")(0), m.Split(" ")(1))
-                   Next
+                   PlayToCapture()
+                   Drop("pb_C05", "pb_C04")
+                   Drop("pb_D04", "pb_C04")
+                   ' Undo the second capture, take the wolf again, then undo back to the first.
                    RollBack(0)
+                   Assert.Equal("pb_blue_home5", Square("pb_C04").Tag)
+                   Drop("pb_D04", "pb_C04")
+                   Assert.Equal(2, KilledPawns.Length)
+                   Assert.Equal(8, KilledPawns(KilledPawnInx).MoveInx)
+                   RollBack(2)
                    Assert.Equal("pb_D04", Pawns(11).MyCurrentLocation)
                    Assert.Equal("pb_blue_home3", Square("pb_D04").Tag)
                    Assert.Same(Forms.graphics.pb_blue_panther.Image, Square("pb_D04").Image)

@@ -37,9 +37,7 @@ Public Class SaveRestoreTests
     Sub A_saved_game_with_a_capture_comes_back_on_restore()
         Ui.Run(Sub()
                    NewHumanGame()
-                   For Each m In {"pb_G05 pb_G04", "pb_C03 pb_C04", "pb_G04 pb_F04", "pb_C04 pb_D04", "pb_F04 pb_E04", "pb_C07 pb_C06", "pb_E04 pb_D04"}
-                       Drop(m.Split(" ")(0), m.Split(" ")(1))
-                   Next
+                   PlayToCapture()
                    Save("a capture")
                    Dim Id = Get_String("select max(ID) from SaveGames")
                    Assert.Equal("a capture", Get_String("select DESCRIPTION from SaveGames where ID = " & Id))

@@ -93,6 +93,13 @@ Friend Module Ui
         Raise(Square(b), "OnDragDrop", New DragEventArgs(New DataObject(Square(a)), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
+    ''' <summary>Seven moves of a new game; the last, the red panther from E04, takes the blue panther on D04.</summary>
+    Sub PlayToCapture()
+        For Each m In {"pb_G05 pb_G04", "pb_C03 pb_C04", "pb_G04 pb_F04", "pb_C04 pb_D04", "pb_F04 pb_E04", "pb_C07 pb_C06", "pb_E04 pb_D04"}
+            Drop(m.Split(" ")(0), m.Split(" ")(1))
+        Next
+    End Sub
+
     ''' <summary>Puts pawn i on a square directly, with its Tag and power, for the rule checks.</summary>
     Sub Place(i As Integer, name As String)
         Square(Pawns(i).MyCurrentLocation).Tag = ""
