@@ -88,6 +88,23 @@ Public Class PlayTests
     End Sub
 
     <Fact>
+    Sub A_left_click_arms_only_the_movers_pawn_and_a_right_click_shows_the_cell()
+        Ui.Run(Sub()
+                   NewHumanGame()
+                   Raise(Square("pb_C07"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+                   Assert.False(MouseIsDown)
+                   Raise(Square("pb_G01"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+                   Assert.True(MouseIsDown)
+                   MouseIsDown = False
+                   Dim Box = Answer("OK")
+                   Raise(Square("pb_G01"), "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+                   Dim Shown = Not Box.Enabled
+                   Box.Stop()
+                   Assert.True(Shown)
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub A_pawn_entering_the_enemy_den_wins()
         Ui.Run(Sub()
                    NewHumanGame()

@@ -50,9 +50,12 @@ Friend Module Ui
         Return t
     End Function
 
-    ''' <summary>Clicks, once it shows, the button with this caption on a window other than MainFrm.</summary>
-    Sub Answer(caption As String)
-        Later(Function()
+    ''' <summary>
+    ''' Clicks, once it shows, the button with this caption on a window other than MainFrm; the
+    ''' returned timer stops once it has.
+    ''' </summary>
+    Function Answer(caption As String) As Timer
+        Return Later(Function()
                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                       If f IsNot Frm AndAlso f.Visible Then
                           For Each b In AllControls(f).OfType(Of Button)()
@@ -65,7 +68,7 @@ Friend Module Ui
                   Next
                   Return False
               End Function)
-    End Sub
+    End Function
 
     Function AllControls(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
