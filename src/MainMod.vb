@@ -359,8 +359,8 @@ Module MainMod
     End Sub
     ''' <summary>
     ''' Rebuilds Route and CanMove for every pawn of colour Kleur from the current board. Rats are
-    ''' checked here directly; all other animals go through Move2FieldAllowed, and Lions and Tigers
-    ''' also get river jumps.
+    ''' checked here directly, on land also through Move2FieldAllowed; all other animals go through
+    ''' it, and Lions and Tigers also get river jumps.
     ''' </summary>
     Public Sub AnalyseMe(Kleur As String)
 
@@ -404,10 +404,12 @@ Module MainMod
                                 If InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Pawns(PawnInx).MyCurrentLocation) = False Then
                                     ' On land the rat may move to an empty field (Strength -1), to
                                     ' a field whose pawn is no stronger (trapped pawns count as
-                                    ' 0), or onto an enemy elephant.
-                                    If Pawns(PawnInx).Strength >= Veld.Strength Or _
+                                    ' 0), or onto an enemy elephant; Move2FieldAllowed keeps it
+                                    ' out of its own den and off its own pawns.
+                                    If (Pawns(PawnInx).Strength >= Veld.Strength Or _
                                             Veld.Tag = "" Or _
-                                            (Veld.Animal = "Elephant" And Veld.Kleur = EnemyColor) Then
+                                            (Veld.Animal = "Elephant" And Veld.Kleur = EnemyColor)) And _
+                                            Move2FieldAllowed(PawnInx, Veld.Veld.Name) Then
                                         Add2Route(PawnInx, Veld.Veld.Name)
                                     End If
                                 End If
@@ -442,9 +444,9 @@ Module MainMod
     End Sub
 
     ''' <summary>
-    ''' Decides whether a pawn may end on Destination; AnalyseMe calls it for every animal except
-    ''' the rat, and DoWaterJumpers for jumps. The ElseIf order is the rule set: own den refused,
-    ''' empty land allowed, empty river only for the rat, and on an occupied field own colour
+    ''' Decides whether a pawn may end on Destination; AnalyseMe calls it for every animal (the
+    ''' rat on land only), and DoWaterJumpers for jumps. The ElseIf order is the rule set: own den
+    ''' refused, empty land allowed, empty river only for the rat, and on an occupied field own colour
     ''' refused before any capture test. Strength is the stored value, so a Lion in an enemy trap
     ''' (0) can be taken by a Cat (2).
     ''' </summary>

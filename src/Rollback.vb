@@ -84,6 +84,8 @@ Public Class Rollback
         Dim LastItemInx As Integer = lv.Items.Count - 1
         Select Case e.KeyCode
             Case Keys.Up, Keys.Down
+                ' An empty history or a cleared selection leaves nothing to describe.
+                If lv.SelectedItems.Count = 0 Then Exit Sub
                 lastlvi = lv.SelectedItems(0)
                 ' The selected row is the newest move when its number equals Count - 1. Otherwise
                 ' the text describes a range from the newest move down to the selection.
@@ -343,8 +345,8 @@ Public Class Rollback
             If Debugrun = True Then WriteLog(GetErrorLineNumber(ex))
             If Debugrun = True Then WriteLog(ex.Message)
             If Debugrun = True Then WriteLog(ex.StackTrace)
-            If Debugrun = True Then WriteLog(ex.InnerException.Message)
-            If Debugrun = True Then WriteLog(ex.InnerException.Source)
+            If Debugrun = True AndAlso ex.InnerException IsNot Nothing Then WriteLog(ex.InnerException.Message)
+            If Debugrun = True AndAlso ex.InnerException IsNot Nothing Then WriteLog(ex.InnerException.Source)
             If Debugrun = True Then WriteLog("----------------------")
             MsgBox("[Rollback] Error: " & ex.Message)
         End Try
@@ -410,8 +412,8 @@ Public Class Rollback
             If Debugrun = True Then WriteLog(GetErrorLineNumber(ex))
             If Debugrun = True Then WriteLog(ex.Message)
             If Debugrun = True Then WriteLog(ex.StackTrace)
-            If Debugrun = True Then WriteLog(ex.InnerException.Message)
-            If Debugrun = True Then WriteLog(ex.InnerException.Source)
+            If Debugrun = True AndAlso ex.InnerException IsNot Nothing Then WriteLog(ex.InnerException.Message)
+            If Debugrun = True AndAlso ex.InnerException IsNot Nothing Then WriteLog(ex.InnerException.Source)
             If Debugrun = True Then WriteLog("----------------------")
             MsgBox("[RollBack-ReviveKilledPawns] Error: " & ex.Message)
         End Try
@@ -512,8 +514,8 @@ Public Class Rollback
             If Debugrun = True Then WriteLog(GetErrorLineNumber(ex))
             If Debugrun = True Then WriteLog(ex.Message)
             If Debugrun = True Then WriteLog(ex.StackTrace)
-            If Debugrun = True Then WriteLog(ex.InnerException.Message)
-            If Debugrun = True Then WriteLog(ex.InnerException.Source)
+            If Debugrun = True AndAlso ex.InnerException IsNot Nothing Then WriteLog(ex.InnerException.Message)
+            If Debugrun = True AndAlso ex.InnerException IsNot Nothing Then WriteLog(ex.InnerException.Source)
             If Debugrun = True Then WriteLog("----------------------")
             Me.Cursor = Cursors.Default
             MsgBox("[MakeRestorePoint] Error: " & ex.Message)

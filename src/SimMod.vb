@@ -720,11 +720,12 @@ Module SimMod
                             Else
                                 ' rat on land : can move to land if not attacking an enemy animal,can move to water five if it is alowed to move
                                 ' and it is not attacking an enemy animal with a higher strength than the Rat or walking to the enemy home
-                                If InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", SimPawns(i).MyCurrentLocation) = 0 AndAlso (SimPawns(i).Strength >= Neighbour.Strength Or Neighbour.Tag = "" Or (Neighbour.Animal = "Elephant" And Neighbour.Kleur = OpposingColor)) Then
+                                If InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", SimPawns(i).MyCurrentLocation) = 0 AndAlso (SimPawns(i).Strength >= Neighbour.Strength Or Neighbour.Tag = "" Or (Neighbour.Animal = "Elephant" And Neighbour.Kleur = OpposingColor)) AndAlso SimMove2FieldAllowed(i, Neighbour.Veld.Name) Then
                                     ' An empty neighbour has Strength -1, so for a Rat on land the
                                     ' strength test also admits empty squares, including water
                                     ' squares. An enemy Elephant is admitted even though its
-                                    ' strength is higher.
+                                    ' strength is higher. SimMove2FieldAllowed refuses its own den
+                                    ' and its own pieces.
                                     Add2SimRoute(i, Neighbour.Veld.Name)
                                 End If
                             End If
@@ -770,7 +771,7 @@ Module SimMod
                 ImmunRatInx = 7
         End Select
 
-        Select Case Pawns(i).MyCurrentLocation
+        Select Case SimPawns(i).MyCurrentLocation
             Case Is = "pb_G02"
                 '--------------------------
                 ' WATERJUMP 1
@@ -780,7 +781,7 @@ Module SimMod
                 If SimMove2FieldAllowed(i, "pb_C02") Then
                     ' The crossed squares are F02, E02 and D02. The space after each comma does no
                     ' harm, because InStr only looks for the location as a substring.
-                    If InStr("pb_F02, pb_E02,pb_D02", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F02, pb_E02,pb_D02", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_C02")
                     End If
                 End If
@@ -791,7 +792,7 @@ Module SimMod
                 ' tiger kan naar C03 springen,
                 ' maar alleen als geen eigen vos tussengevoegd
                 If SimMove2FieldAllowed(i, "pb_C03") Then
-                    If InStr("pb_F03, pb_E03,pb_D03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F03, pb_E03,pb_D03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_C03")
                     End If
                 End If
@@ -802,7 +803,7 @@ Module SimMod
                 ' tiger kan naar C05 springen,
                 ' maar alleen als geen eigen vos tussengevoegd
                 If SimMove2FieldAllowed(i, "pb_C05") Then
-                    If InStr("pb_F05, pb_E05,pb_D05", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F05, pb_E05,pb_D05", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_C05")
                     End If
                 End If
@@ -813,7 +814,7 @@ Module SimMod
                 ' tiger kan naar C06 springen,
                 ' maar alleen als geen eigen vos tussengevoegd
                 If SimMove2FieldAllowed(i, "pb_C06") Then
-                    If InStr("pb_F06, pb_E06,pb_D06", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F06, pb_E06,pb_D06", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_C06")
                     End If
                 End If
@@ -822,7 +823,7 @@ Module SimMod
                 ' WATERJUMP BACK 1 
                 '----------------------------------
                 If SimMove2FieldAllowed(i, "pb_G02") Then
-                    If InStr("pb_F02, pb_E02,pb_D02", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F02, pb_E02,pb_D02", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_G02")
                     End If
                 End If
@@ -831,7 +832,7 @@ Module SimMod
                 ' WATERJUMP BACK 2
                 '----------------------------------
                 If SimMove2FieldAllowed(i, "pb_G03") Then
-                    If InStr("pb_F03, pb_E03,pb_D03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F03, pb_E03,pb_D03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_G03")
                     End If
                 End If
@@ -840,7 +841,7 @@ Module SimMod
                 ' WATERJUMP BACK 3
                 '----------------------------------
                 If SimMove2FieldAllowed(i, "pb_G05") Then
-                    If InStr("pb_F05, pb_E05,pb_D05", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F05, pb_E05,pb_D05", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_G05")
                     End If
                 End If
@@ -849,7 +850,7 @@ Module SimMod
                 ' WATERJUMP BACK 4
                 '----------------------------------
                 If SimMove2FieldAllowed(i, "pb_G06") Then
-                    If InStr("pb_F06, pb_E06,pb_D06", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F06, pb_E06,pb_D06", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_G06")
                     End If
                 End If
@@ -860,7 +861,7 @@ Module SimMod
                 ' UP
                 '-----------------------------------
                 If SimMove2FieldAllowed(i, "pb_D04") Then
-                    If InStr("pb_D02,pb_D03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_D02,pb_D03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_D04")
                     End If
                 End If
@@ -871,7 +872,7 @@ Module SimMod
                 ' WATERJUMP DOWN
                 '----------------------------------
                 If SimMove2FieldAllowed(i, "pb_E04") Then
-                    If InStr("pb_E02,pb_E03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_E02,pb_E03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_E04")
                     End If
                 End If
@@ -880,7 +881,7 @@ Module SimMod
                 ' WATERJUMP up
                 '-----------------------------------
                 If SimMove2FieldAllowed(i, "pb_F04") Then
-                    If InStr("pb_F02,pb_F03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F02,pb_F03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_F04")
                     End If
                 End If
@@ -889,7 +890,7 @@ Module SimMod
                 ' UP
                 '-----------------------------------
                 If SimMove2FieldAllowed(i, "pb_D01") Then
-                    If InStr("pb_D02,pb_D03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_D02,pb_D03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_D01")
                     End If
                 End If
@@ -900,7 +901,7 @@ Module SimMod
                 ' WATERJUMP DOWN
                 '----------------------------------
                 If SimMove2FieldAllowed(i, "pb_E01") Then
-                    If InStr("pb_E02,pb_E03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_E02,pb_E03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_E01")
                     End If
                 End If
@@ -909,7 +910,7 @@ Module SimMod
                 ' WATERJUMP up
                 '-----------------------------------
                 If SimMove2FieldAllowed(i, "pb_F01") Then
-                    If InStr("pb_F02,pb_F03", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F02,pb_F03", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_F01")
                     End If
                 End If
@@ -919,7 +920,7 @@ Module SimMod
                 ' UP
                 '-----------------------------------
                 If SimMove2FieldAllowed(i, "pb_D04") Then
-                    If InStr("pb_D05,pb_D06", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_D05,pb_D06", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_D04")
                     End If
                 End If
@@ -930,7 +931,7 @@ Module SimMod
                 ' WATERJUMP DOWN
                 '----------------------------------
                 If SimMove2FieldAllowed(i, "pb_E04") Then
-                    If InStr("pb_E05,pb_E06", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_E05,pb_E06", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_E04")
                     End If
                 End If
@@ -939,7 +940,7 @@ Module SimMod
                 ' WATERJUMP up
                 '-----------------------------------
                 If SimMove2FieldAllowed(i, "pb_F04") Then
-                    If InStr("pb_F05,pb_F06", Pawns(ImmunRatInx).MyCurrentLocation) = 0 Then
+                    If InStr("pb_F05,pb_F06", SimPawns(ImmunRatInx).MyCurrentLocation) = 0 Then
                         Add2SimRoute(i, "pb_F04")
                     End If
                 End If
@@ -1390,7 +1391,7 @@ Module SimMod
 ' Takes the highest Damage over the filled SimLevel2 entries. Entries never reached because of the
 ' cut-off have Zet Nothing and are left out.
 BepaalMax:
-        j = -10000000
+        j = -999999999
         For q As Integer = 0 To SimLevel2.Length - 1
             If SimLevel2(q).Zet IsNot Nothing Then
                 If SimLevel2(q).Damage > j Then

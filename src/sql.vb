@@ -33,8 +33,8 @@ Module SQL
             ' Write content of the array as separate records
             Dim myDynamicPart As String
             For myRecnum = 0 To KilledPawns.Length - 1
-                Dim mySource As String = MoveHistory(myRecnum).Source.Name
-                Dim myDestination As String = MoveHistory(myRecnum).Destination.Name
+                Dim mySource As String = MoveHistory(KilledPawns(myRecnum).MoveInx).Source.Name
+                Dim myDestination As String = MoveHistory(KilledPawns(myRecnum).MoveInx).Destination.Name
                 myDynamicPart = myRecnum & "," &
                     KilledPawns(myRecnum).MoveInx & "," &
                     ID & "," &
@@ -510,12 +510,12 @@ Module SQL
             SqlDbCmd.Dispose()
 
             If Connect.State() = ConnectionState.Open Then Connect.Close()
+            myResult = myNewId
 
         Catch ex As Exception
             MsgBox("[GME_SEQ1_NEXTVAL] error: " & ex.Message, MsgBoxStyle.Exclamation, "The Game says:")
             myResult = -1
         End Try
-        myResult = myNewId
 
         Return myResult
     End Function

@@ -46,6 +46,22 @@ Public Class ComputerTests
     End Sub
 
     <Fact>
+    Sub The_search_builds_its_routes_from_the_simulated_board()
+        Ui.Run(Sub()
+                   ' The blue tiger steps from C04 to D04 in the search only; from there it jumps
+                   ' the river to D01.
+                   NewHumanGame()
+                   Place(10, "pb_C04")
+                   For l As Integer = 0 To Pawns.Length - 1
+                       SimPawns(l) = Pawns(l)
+                   Next
+                   SimulateABlueMove("pb_C04", "pb_D04")
+                   AnalyseSimPawns("Blue")
+                   Assert.Contains("pb_D01", SimPawns(10).Route.Split(","))
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub The_strength_chosen_in_the_main_window_is_kept_in_the_setting()
         Ui.Run(Sub()
                    NewHumanGame()

@@ -77,13 +77,19 @@ Public Class PlayTests
                    Assert.Equal(0, Pawns(4).Strength)
                    AnalyseMe("Blue")
                    Assert.Contains("pb_B04", Pawns(14).Route)
+                   ' The red rat beside it takes no pawn of its own.
+                   Place(7, "pb_B03")
+                   AnalyseMe("Red")
+                   Assert.DoesNotContain("pb_B04", Pawns(7).Route)
                    Place(4, "pb_B05")
                    Assert.Equal(4, Pawns(4).Strength)
 
-                   ' No pawn enters its own den.
+                   ' No pawn enters its own den, the rat neither.
                    Place(4, "pb_H04")
+                   Place(7, "pb_I05")
                    AnalyseMe("Red")
                    Assert.DoesNotContain("pb_I04", Pawns(4).Route)
+                   Assert.DoesNotContain("pb_I04", Pawns(7).Route)
                End Sub)
     End Sub
 

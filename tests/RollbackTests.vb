@@ -1,16 +1,30 @@
 Public Class RollbackTests
-    ''' <summary>Opens Rollback from the main window and rolls back to the move in row.</summary>
-    Private Sub RollBack(row As Integer, Optional restorePoint As Boolean = False)
+    ''' <summary>Opens Rollback from the main window, runs act in it and gives back what it threw.</summary>
+    Private Function InRollback(act As Action) As Exception
+        Dim Failure As Exception = Nothing
         Later(Function()
                   Dim dlg = Forms.Rollback
                   If Not dlg.Visible Then Return False
-                  dlg.chk_restorepoint.Checked = restorePoint
-                  dlg.lv.Items(row).Selected = True
-                  dlg.btn_undo.PerformClick()
+                  Try
+                      act()
+                  Catch ex As Exception
+                      Failure = ex
+                  End Try
                   dlg.btn_exit.PerformClick()
                   Return True
               End Function)
         Raise(Frm.pb_undo, "OnClick", EventArgs.Empty)
+        Return Failure
+    End Function
+
+    ''' <summary>Opens Rollback from the main window and rolls back to the move in row.</summary>
+    Private Sub RollBack(row As Integer, Optional restorePoint As Boolean = False)
+        Dim Failure = InRollback(Sub()
+                                     Forms.Rollback.chk_restorepoint.Checked = restorePoint
+                                     Forms.Rollback.lv.Items(row).Selected = True
+                                     Forms.Rollback.btn_undo.PerformClick()
+                                 End Sub)
+        If Failure IsNot Nothing Then Throw Failure
     End Sub
 
     <Fact>
@@ -58,6 +72,37 @@ Public Class RollbackTests
                    Assert.Equal("pb_red_home3", Square("pb_E04").Tag)
                    Assert.Null(KilledPawns)
                    Assert.Equal(0, CurrentPlayer)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub Undo_with_nothing_selected_reports_its_error_and_an_arrow_key_on_an_empty_list_does_nothing()
+        Ui.Run(Sub()
+                   NewHumanGame()
+                   Drop("pb_G01", "pb_F01")
+                   ' With the debug log on, the error dump must not fail on its own.
+                   LogDir = IO.Path.Combine(Environment.CurrentDirectory, "log")
+                   DebugLogFile = IO.Path.Combine(LogDir, "debug.log")
+                   Debugrun = True
+                   Dim Box As Timer = Nothing
+                   Dim Failure As Exception
+                   Try
+                       Failure = InRollback(Sub()
+                                                Forms.Rollback.lv.SelectedItems.Clear()
+                                                Box = Answer("OK")
+                                                Forms.Rollback.btn_undo.PerformClick()
+                                            End Sub)
+                   Finally
+                       Debugrun = False
+                   End Try
+                   Dim Shown = Not Box.Enabled
+                   Box.Stop()
+                   Assert.Null(Failure)
+                   Assert.True(Shown)
+                   Assert.Equal("pb_red_home0", Square("pb_F01").Tag)
+                   ' Once all is rolled back the list is empty, and an arrow key finds nothing.
+                   RollBack(0)
+                   Assert.Null(InRollback(Sub() Raise(Forms.Rollback.lv, "OnKeyUp", New KeyEventArgs(Keys.Down))))
                End Sub)
     End Sub
 
