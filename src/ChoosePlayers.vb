@@ -8,7 +8,7 @@ Public Class ChoosePlayers
         cmb_red.SelectedIndex = 0
         ' Player types are stored as the combo item text, so these strings must match the items
         ' exactly.
-        If PlayerSequence(1).myTypeOfPlayer = "Human Opponent" Then
+        If PlayerSequence(1).myTypeOfPlayer = HumanOpponent Then
             cmb_blue.SelectedIndex = 0
             lbl_ai.Visible = False
             cmb_ai_level.Visible = False
@@ -41,7 +41,7 @@ Public Class ChoosePlayers
         PlayerSequence(1).myTypeOfPlayer = cmb_blue.Text
         MainFrm.pctCurrPlayer.Image = graphics.elephant_red_75px.Image
         MainFrm.txt_info.Text = "Game on" + vbCrLf + PlayerSequence(CurrentPlayer).myAlias + " make your move."
-        If PlayerSequence(1).myTypeOfPlayer = "Computer Opponent" Then
+        If PlayerSequence(1).myTypeOfPlayer = ComputerOpponent Then
             MainFrm.cmb_ai_level.SelectedIndex = CInt(My.Settings.AI_Level) - 3 'AI level is 3 when word is at index 0
             MainFrm.lbl_ai.Visible = True
             MainFrm.cmb_ai_level.Visible = True

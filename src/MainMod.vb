@@ -158,8 +158,8 @@ Module MainMod
                     Exit Sub
                 End If
 
-                If (PlayerSequence(0).myTypeOfPlayer = "Computer Opponent") _
-                    And (PlayerSequence(1).myTypeOfPlayer = "Computer Opponent") _
+                If (PlayerSequence(0).myTypeOfPlayer = ComputerOpponent) _
+                    And (PlayerSequence(1).myTypeOfPlayer = ComputerOpponent) _
                     Then
                     ' Length is MoveHistoryInx + 1 and grows by one per move, so the draw triggers
                     ' exactly at the 500th recorded move.
@@ -222,7 +222,7 @@ Module MainMod
 
         End Select
 
-        If GameStage = "Running" And PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+        If GameStage = "Running" And PlayerSequence(CurrentPlayer).myTypeOfPlayer = ComputerOpponent Then
             Select Case PlayerSequence(CurrentPlayer).myColor
                 Case "Red"
                     SimMod.doRedMove()
@@ -393,7 +393,7 @@ Module MainMod
                     Select Case Pawns(PawnInx).Animal
                         Case "Rat"
                             'if in pit then for each Animal in a bordering pit or home cell
-                            If InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Pawns(PawnInx).MyCurrentLocation) Then
+                            If InStr(Watervelden, Pawns(PawnInx).MyCurrentLocation) Then
                                 ' From a river field the rat takes no capture other than a rat.
                                 If Veld.Animal = "Rat" Or Veld.Tag = "" Then
                                     Add2Route(PawnInx, Veld.Veld.Name)
@@ -401,7 +401,7 @@ Module MainMod
                             Else
 
                                 ' if Animal has a neighboring cell with a lower rank , home or is an Elephant (and jumped oppenent is a rat in the river) Then
-                                If InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Pawns(PawnInx).MyCurrentLocation) = False Then
+                                If InStr(Watervelden, Pawns(PawnInx).MyCurrentLocation) = False Then
                                     ' On land the rat may move to an empty field (Strength -1), to
                                     ' a field whose pawn is no stronger (trapped pawns count as
                                     ' 0), or onto an enemy elephant; Move2FieldAllowed keeps it
@@ -463,17 +463,17 @@ Module MainMod
             Allowed = False
         ElseIf Destination = "pb_A04" And Pawns(PawnInx).MyColor = "Blue" Then
             Allowed = False
-        ElseIf DestInx = -1 And InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Destination) = 0 Then
+        ElseIf DestInx = -1 And InStr(Watervelden, Destination) = 0 Then
             Allowed = True
-        ElseIf DestInx = -1 And InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Destination) <> 0 And Pawns(PawnInx).Animal = "Rat" Then
+        ElseIf DestInx = -1 And InStr(Watervelden, Destination) <> 0 And Pawns(PawnInx).Animal = "Rat" Then
             'Only the rat may swim.
             Allowed = True
         ElseIf DestInx <> -1 Then
             If Pawns(DestInx).MyColor = MyColor Then
                 Allowed = False
-            ElseIf Pawns(PawnInx).Animal = "Rat" And InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Pawns(PawnInx).MyCurrentLocation) = 0 And Pawns(DestInx).Animal = "Elephant" Then
+            ElseIf Pawns(PawnInx).Animal = "Rat" And InStr(Watervelden, Pawns(PawnInx).MyCurrentLocation) = 0 And Pawns(DestInx).Animal = "Elephant" Then
                 Allowed = True
-            ElseIf Pawns(PawnInx).Animal <> "Rat" And InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Destination) <> 0 Then
+            ElseIf Pawns(PawnInx).Animal <> "Rat" And InStr(Watervelden, Destination) <> 0 Then
                 Allowed = False
             ElseIf Pawns(PawnInx).Animal = "Elephant" And Pawns(DestInx).Animal = "Rat" Then
                 Allowed = False

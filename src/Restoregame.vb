@@ -87,10 +87,10 @@ Public Class Restoregame
             MainFrm.pb_yield_button.Image = graphics.pb_yield_inactive.Image
             MainFrm.pb_draw_button.Image = graphics.pb_draw_inactive.Image
         End If
-        If PlayerSequence(1).myTypeOfPlayer = "Computer Opponent" Then
+        If PlayerSequence(1).myTypeOfPlayer = ComputerOpponent Then
             MainFrm.cmb_ai_level.SelectedIndex = CInt(My.Settings.AI_Level) - 3 'AI level is 3 when word is at index 0
         End If
-        MainFrm.lbl_ai.Visible = PlayerSequence(1).myTypeOfPlayer = "Computer Opponent"
+        MainFrm.lbl_ai.Visible = PlayerSequence(1).myTypeOfPlayer = ComputerOpponent
         MainFrm.cmb_ai_level.Visible = MainFrm.lbl_ai.Visible
         AnalyseMe("Blue")
         AnalyseMe("Red")

@@ -333,7 +333,7 @@ Public Class Rollback
             If Debugrun = True Then WriteLog("Rollback gives turn back to " & PlayerSequence(CurrentPlayer).myAlias)
             ' A computer player to move plays at once. DoEvents first lets pending messages, such
             ' as repaints of the restored board, be processed.
-            If PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+            If PlayerSequence(CurrentPlayer).myTypeOfPlayer = ComputerOpponent Then
                 Application.DoEvents()
                 Select Case PlayerSequence(CurrentPlayer).myColor
                     Case "Red" : doRedMove()

@@ -619,19 +619,19 @@ Module SimMod
             ok = False
         ElseIf Destination = "pb_A04" And SimPawns(PawnInx).MyColor = "Blue" Then
             ok = False
-        ElseIf inx = -1 And InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Destination) = 0 Then
+        ElseIf inx = -1 And InStr(Watervelden, Destination) = 0 Then
             ok = True
-        ElseIf inx = -1 And InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Destination) <> 0 And SimPawns(PawnInx).Animal = "Rat" Then
+        ElseIf inx = -1 And InStr(Watervelden, Destination) <> 0 And SimPawns(PawnInx).Animal = "Rat" Then
             ok = True
         ElseIf inx <> -1 Then
             'dan van eigen team
             If SimPawns(inx).MyColor = OurTeamColor Then
                 ' A piece never takes a piece of its own colour.
                 ok = False
-            ElseIf SimPawns(PawnInx).Animal = "Rat" And (InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", SimPawns(PawnInx).MyCurrentLocation) = 0 And SimPawns(inx).Animal = "Elephant") Then
+            ElseIf SimPawns(PawnInx).Animal = "Rat" And (InStr(Watervelden, SimPawns(PawnInx).MyCurrentLocation) = 0 And SimPawns(inx).Animal = "Elephant") Then
                 '‘from land to water check
                 ok = True
-            ElseIf SimPawns(PawnInx).Animal <> "Rat" And (InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", Destination) <> 0) Then '‘not allowed to move beasts to water
+            ElseIf SimPawns(PawnInx).Animal <> "Rat" And (InStr(Watervelden, Destination) <> 0) Then '‘not allowed to move beasts to water
                 ' A Rat reaches the Elephant branch above only when it attacks from land. From
                 ' water it falls through to the strength test, which a Rat loses against any
                 ' Elephant not standing in a trap.
@@ -670,7 +670,7 @@ Module SimMod
             If Neighbour.Kleur = EnemyTeamColor And Neighbour.Strength >= Pawns(i).Strength Then
                 IsSuicide = True
             End If
-            If Neighbour.Kleur = EnemyTeamColor And Neighbour.Animal = "Rat" And Pawns(i).Animal = "Elephant" AndAlso InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", SimPawns(Neighbour.PawnInx).MyCurrentLocation) = 0 Then
+            If Neighbour.Kleur = EnemyTeamColor And Neighbour.Animal = "Rat" And Pawns(i).Animal = "Elephant" AndAlso InStr(Watervelden, SimPawns(Neighbour.PawnInx).MyCurrentLocation) = 0 Then
                 IsSuicide = True
             End If
         Next
@@ -712,7 +712,7 @@ Module SimMod
                         Case Is = "Rat"
                             ' A Rat in the water may only step to an empty square or onto a Rat.
                             ' It never captures another animal from the water.
-                            If InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", SimPawns(i).MyCurrentLocation) <> 0 Then
+                            If InStr(Watervelden, SimPawns(i).MyCurrentLocation) <> 0 Then
                                 '‘ first route setting else block: rat in water only move to land, not attack enemy animal
                                 If Neighbour.Animal = "Rat" Or Neighbour.Tag = "" Then    '‘ Rat can move to land cell if it is not attacking enemy
                                     Add2SimRoute(i, Neighbour.Veld.Name)
@@ -720,7 +720,7 @@ Module SimMod
                             Else
                                 ' rat on land : can move to land if not attacking an enemy animal,can move to water five if it is alowed to move
                                 ' and it is not attacking an enemy animal with a higher strength than the Rat or walking to the enemy home
-                                If InStr("pb_D02,pb_D03,pb_D05,pb_D06,pb_E02,pb_E03,pb_E05,pb_E06,pb_F02,pb_F03,pb_F05,pb_F06 ", SimPawns(i).MyCurrentLocation) = 0 AndAlso (SimPawns(i).Strength >= Neighbour.Strength Or Neighbour.Tag = "" Or (Neighbour.Animal = "Elephant" And Neighbour.Kleur = OpposingColor)) AndAlso SimMove2FieldAllowed(i, Neighbour.Veld.Name) Then
+                                If InStr(Watervelden, SimPawns(i).MyCurrentLocation) = 0 AndAlso (SimPawns(i).Strength >= Neighbour.Strength Or Neighbour.Tag = "" Or (Neighbour.Animal = "Elephant" And Neighbour.Kleur = OpposingColor)) AndAlso SimMove2FieldAllowed(i, Neighbour.Veld.Name) Then
                                     ' An empty neighbour has Strength -1, so for a Rat on land the
                                     ' strength test also admits empty squares, including water
                                     ' squares. An enemy Elephant is admitted even though its
