@@ -72,11 +72,8 @@ Module MainMod
     ''' Dropping on the same field does nothing: no history entry and no turn change.
     ''' </summary>
     Public Sub DoBoardDragDrop(ByRef sender As Object, ByRef e As DragEventArgs, ByVal pb_source As PictureBox, ByVal pb_sender As PictureBox)
-        Dim PawnInx As Integer, MsgTitle As String, MsgText As String
-        Dim pb As PictureBox, tmpPawnInx As Integer
-        pb = pb_source
-        tmpPawnInx = GetPawnInx(pb.Tag)
-        PawnInx = tmpPawnInx
+        Dim PawnInx As Integer
+        PawnInx = GetPawnInx(pb_source.Tag)
         If pb_sender.Name <> pb_source.Name Then
             Try
                 'Store what has happened.
@@ -197,7 +194,6 @@ Module MainMod
     ''' </summary>
     Public Sub SwapPlayers()
         Dim StatusTxt As String
-        Dim ComputerHasToMoveNow As Boolean = False
         CurrentPlayer = CurrentPlayer + 1
         If CurrentPlayer = 2 Then
             CurrentPlayer = 0
@@ -246,16 +242,13 @@ Module MainMod
     ''' game is not Idle. A right click shows a diagnostic box for the field.
     ''' </summary>
     Public Sub DoBoardMouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
-        Dim mousedownaction As String, PawnInx As Integer, MsgTitle As String, MsgText As String
+        Dim PawnInx As Integer
         Dim pb As Windows.Forms.PictureBox
-        Dim tmpPawnInx As Integer
         pb = sender
         If pb.Tag = "" Then
             PawnInx = -1
         Else
-            pb = sender
-            tmpPawnInx = GetPawnInx(pb.Tag)
-            PawnInx = tmpPawnInx
+            PawnInx = GetPawnInx(pb.Tag)
             If PawnInx = -1 Then
                 MsgBox("Could not find Pawn Index for " & pb.Tag)
                 Exit Sub
@@ -323,7 +316,6 @@ Module MainMod
     ''' the pawn's Route fields, so only legal destinations accept the drop.
     ''' </summary>
     Public Sub DoBoardMouseMove(ByRef sender As Object, ByRef e As Windows.Forms.MouseEventArgs)
-        Dim tmpPawnInx As Integer, MsgTitle As String, MsgText As String
         'DO NOT SET PCTPICKEDPAWN to Visible := True => Will alter layerpositions and therefore also the pictureboxes.....
         If MouseIsDown Then
             Dim PawnInx As Integer = -1
@@ -331,8 +323,7 @@ Module MainMod
                 MouseIsDown = False
                 Exit Sub
             End If
-            tmpPawnInx = GetPawnInx(sender.tag)
-            PawnInx = tmpPawnInx
+            PawnInx = GetPawnInx(sender.tag)
             If PawnInx = -1 Then
                 MsgBox("Could not find Pawn Index for " & sender.Tag)
                 Exit Sub
@@ -364,7 +355,7 @@ Module MainMod
     ''' </summary>
     Public Sub AnalyseMe(Kleur As String)
 
-        Dim myBuur As String, EnemyColor As String, MoveThru As Boolean
+        Dim EnemyColor As String
         Dim PawnInx As Integer
 
         EnemyColor = ""
@@ -386,8 +377,6 @@ Module MainMod
         For PawnInx = 0 To Pawns.Length - 1
             ' Pawns whose location contains "home" are off the board and get no route.
             If Pawns(PawnInx).MyColor = Kleur And InStr(Pawns(PawnInx).MyCurrentLocation, "home") = 0 Then
-                Dim MyPawn As PictureBox, MyPawnInx As Integer, MyField As PictureBox, MyFieldInx As Integer
-                Dim arrayField As PictureBox
                 Get_Aangrenzend(Pawns(PawnInx).MyCurrentLocation)
                 For Each Veld In Aangrenzend 'Array with all surrounding fields.
                     Select Case Pawns(PawnInx).Animal
@@ -454,10 +443,7 @@ Module MainMod
         Dim Allowed As Boolean = False
         Dim DestInx As Integer = -1
         Dim MyColor As String = Pawns(PawnInx).MyColor
-        Select Case MyColor
-            Case "Red"
-        End Select
-        DestInx = GetPawnInxOnVeld(CType(MainFrm.Controls(Destination), PictureBox).Name)
+        DestInx = GetPawnInxOnVeld(MainFrm.Controls(Destination).Name)
         If Destination = "pb_I04" And Pawns(PawnInx).MyColor = "Red" Then
             'A pawn may not enter its own den.
             Allowed = False
@@ -736,11 +722,6 @@ Module MainMod
             end_x = Bestemming.Location.X
             end_y = Bestemming.Location.Y
 
-            current_x = MainFrm.pb_temp.Location.X
-            current_y = MainFrm.pb_temp.Location.Y
-            end_x = Bestemming.Location.X
-            end_y = Bestemming.Location.Y
-
 
             If current_y = end_y Then 'Horizontal Movement
                 yStep = 1
@@ -859,8 +840,7 @@ Module MainMod
     ''' symbols are available.
     ''' </summary>
     Function GetErrorLineNumber(ByRef ex As Exception) As String
-        Dim botline = New Diagnostics.StackTrace(True)
-        botline = New Diagnostics.StackTrace(ex, True)
+        Dim botline = New Diagnostics.StackTrace(ex, True)
         Return "Error at Line: " & botline.GetFrame(0).GetFileLineNumber.ToString
     End Function
 
@@ -887,7 +867,7 @@ Module MainMod
     ''' </summary>
     Public Function MiniMaxCellValue(i As Integer) As Integer
         MiniMaxCellValue = 0
-        Dim CurrField As String, Animal As String
+        Dim CurrField As String
         CurrField = Pawns(i).MyCurrentLocation
         ' For indices 8 and up the field is translated through Opposite first, so one set of
         ' tables serves both sides.
@@ -950,7 +930,6 @@ Module MainMod
     ''' </summary>
     Public Function SetPower(ByVal i As Integer) As Integer
         Dim pb As PictureBox, Newstrength As Integer = 0
-        Dim CurrPower As Integer
 
         pb = MainFrm.Controls(Pawns(i).MyCurrentLocation)
         If InStr("pb_A03, pb_A05, pb_B04,", Pawns(i).MyCurrentLocation) And Pawns(i).MyColor = "Red" Then
