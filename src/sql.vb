@@ -636,8 +636,6 @@ Module SQL
                             ReDim Preserve MoveHistory(RecNum)
                         End If
 
-                        ReDim Preserve MoveHistory(RecNum)
-
                         SourceName = Datareader.GetString(Datareader.GetOrdinal("Source"))
                         DestinationName = Datareader.GetString(Datareader.GetOrdinal("Destination"))
                         ' Board fields are stored by control name. A name not found on MainFrm
@@ -710,8 +708,6 @@ Module SQL
                         Else
                             ReDim Preserve KilledPawns(RecNum)
                         End If
-
-                        ReDim Preserve KilledPawns(RecNum)
 
                         KillingFieldName = Datareader.GetString(Datareader.GetOrdinal("KillingField"))
                         myKillingField = TryCast(MainFrm.Controls(KillingFieldName), PictureBox)
