@@ -52,7 +52,6 @@ Public Class Rollback
         lv.Focus()
         lv.FocusedItem = lv.Items(0)
         lv.Select()
-        Dim LastItemInx As Integer = lv.Items.Count - 1
         If lv.SelectedItems.Count = 0 Then
             'do nothing
         Else
@@ -185,11 +184,10 @@ Public Class Rollback
                 Else
                     MakeRestorePoint(RestorePointOK, ErrorMsg)
                     If Not RestorePointOK Then
-                        ' The & operator joins 32 and 4 into "324", which converts to MsgBoxStyle
-                        ' 324: Yes/No buttons, an information icon and No as the default button.
-                        ' Ok is never returned here, so only Yes continues the rollback.
+                        ' Yes/No buttons, an information icon and No as the default button. Ok is
+                        ' never returned here, so only Yes continues the rollback.
                         Select Case MsgBox("Failed to make a restorepoint: " & ControlChars.CrLf & ErrorMsg & ControlChars.CrLf & "Continue with Rollback anyway?",
-                                           32 & 4, "Rollback says:")
+                                           MsgBoxStyle.YesNo Or MsgBoxStyle.Information Or MsgBoxStyle.DefaultButton2, "Rollback says:")
                             Case MsgBoxResult.Ok, MsgBoxResult.Yes
                                 'do nothing
                             Case Else
