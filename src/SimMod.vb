@@ -198,7 +198,7 @@ Module SimMod
     ''' <summary>
     ''' Same pattern as Afb0, but pawn 7 goes to pb_F06 instead of pb_F07.
     ''' </summary>
-    Public Sub afb2()
+    Public Sub Afb2()
         Dim FromObj As PictureBox = Nothing
         Dim ToObj As PictureBox = Nothing
         FromObj = MainFrm.Controls(Pawns(15).MyBaseLocation)
